@@ -81,8 +81,8 @@ Public Class CF_PI
     ''' fifteen.
     ''' </summary>
     Private Function CheckCF(ByVal CF As String) As Boolean
-        ' Only the length is checked here. Character classes are not validated before the tables
-        ' are applied.
+        ' Only the length is checked here. A character outside 0-9 and A-Z matches no Case in the
+        ' tables below, and the code is then not valid.
         If Not Len(CF) = 16 Then
             CheckCF = False
         Else
@@ -161,6 +161,7 @@ Public Class CF_PI
                     Case "X" : DispPar = 23
                     Case "Y" : DispPar = 24
                     Case "Z" : DispPar = 25
+                    Case Else : CheckCF = False : Exit Function
                 End Select
                 SumDispPar += DispPar
             Next
@@ -204,6 +205,7 @@ Public Class CF_PI
                     Case "X" : DispDisp = 25
                     Case "Y" : DispDisp = 24
                     Case "Z" : DispDisp = 23
+                    Case Else : CheckCF = False : Exit Function
                 End Select
                 SumDispDisp += DispDisp
             Next

@@ -34,6 +34,8 @@ Public Class CF_PITests
         Assert.Equal("RSSMRA80A01H501U", Form.txtDato.Text)
         Assert.Equal("Attenzione:" & vbNewLine & "'RSSMRA80A01H501A'" & vbNewLine & "non è un Codice Fiscale valido!", Verifica("RSSMRA80A01H501A", Form.rdbCF))
         Assert.Equal("Attenzione:" & vbNewLine & "'RSSMRA80A01H501UU'" & vbNewLine & "non è un Codice Fiscale valido!", Verifica("RSSMRA80A01H501UU", Form.rdbCF))
+        Assert.Equal("Attenzione:" & vbNewLine & "'RSSMRA80A 1H501U'" & vbNewLine & "non è un Codice Fiscale valido!", Verifica("RSSMRA80A 1H501U", Form.rdbCF))
+        Assert.Equal("Attenzione:" & vbNewLine & "'RSSM-A80A01H501Y'" & vbNewLine & "non è un Codice Fiscale valido!", Verifica("RSSM-A80A01H501Y", Form.rdbCF))
         Assert.Equal("Attenzione:" & vbNewLine & "Impossibile procedere con il controllo perché non è stato inserito alcun Codice Fiscale!", Verifica("", Form.rdbCF))
     End Sub
 
