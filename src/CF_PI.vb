@@ -49,21 +49,21 @@ Public Class CF_PI
         If Not PI Like "###########" Then
             CheckPI = False
         Else
-            Dim Som As Integer = 0, DoppounoSol As Integer, DoppodueSol As Integer
+            Dim SumDispari As Integer = 0, Doppio As Integer, SumPari As Integer
             For i As Integer = 1 To 9 Step 2
-                Som += Val(Mid(PI, i, 1))
+                SumDispari += Val(Mid(PI, i, 1))
             Next
             For i As Integer = 2 To 10 Step 2
-                DoppounoSol = 2 * Val(Mid(PI, i, 1))
-                If DoppounoSol > 9 Then
+                Doppio = 2 * Val(Mid(PI, i, 1))
+                If Doppio > 9 Then
                     ' A doubled digit from 10 to 18 becomes the sum of its two digits, e.g. 8
                     ' doubled is 16, which gives 1+6=7. The Integer is converted to text so that
                     ' Left and Right can take its digits.
-                    DoppounoSol = Val(Strings.Left(DoppounoSol, 1)) + Val(Strings.Right(DoppounoSol, 1))
+                    Doppio = Val(Strings.Left(Doppio, 1)) + Val(Strings.Right(Doppio, 1))
                 End If
-                DoppodueSol += DoppounoSol
+                SumPari += Doppio
             Next
-            Dim Sum As Integer = DoppodueSol + Som
+            Dim Sum As Integer = SumPari + SumDispari
             Dim SumUltimaCifra As Integer = Sum Mod 10
             ' The outer Mod 10 turns a result of 10 into 0 when Sum is already a multiple of 10.
             ' Example: for 1234567890, the odd digits give 25 and the even digits give 22, so Sum
